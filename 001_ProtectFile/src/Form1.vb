@@ -120,7 +120,7 @@ Public Class Form1
 
         For io_count = 0 To DataGridView1.Rows.Count - 1
             System.Windows.Forms.Application.DoEvents()
-            Dim aryFile As String() = Split(DataGridView1(0, io_count).Value, "\")
+            Dim aryFile As String() = Split(DataGridView1(0, io_count).Value, Path.DirectorySeparatorChar)
             newFileName = aryFile(aryFile.Length - 1)
 
             strPath = Txt_Out_File.Text + "\" + newFileName + ".prc"

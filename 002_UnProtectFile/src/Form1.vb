@@ -154,7 +154,7 @@ Public Class Form1
 
             'フルパスからファイル名を分離
             Dim _split() As String
-            _split = Split(DataGridView1.Item(0, i).Value, "\")
+            _split = Split(DataGridView1.Item(0, i).Value, Path.DirectorySeparatorChar)
             File_Name = Replace(_split(_split.Length - 1), ".prc", "")
 
             'フルパス
