@@ -4,19 +4,7 @@ Imports ProtectFile.Regist
 ''' 001_ProtectFile（暗号化プログラム）のテストです。
 ''' </summary>
 Public Class ProtectFileTests
-    Implements IDisposable
-
-    Private ReadOnly Work As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-    Private ReadOnly Form As New ProtectFile.Form1()
-
-    Public Sub New()
-        Form.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Close()
-        Directory.Delete(Work, True)
-    End Sub
+    Inherits FormTests(Of ProtectFile.Form1)
 
     ''' <summary>
     ''' テキストとバイナリの2つのファイルを作ります。
@@ -91,13 +79,6 @@ Public Class ProtectFileTests
 
         Form.Btn_List_Clear.PerformClick()
         Assert.Equal(0, Form.DataGridView1.Rows.Count)
-    End Sub
-
-    ''' <summary>
-    ''' コントロールのイベントを、利用者の操作と同じ On～ メソッドから起こします。
-    ''' </summary>
-    Friend Shared Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(Method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {e})
     End Sub
 
     <Fact>

@@ -2,19 +2,7 @@
 ''' 002_UnProtectFile（複合化プログラム）のテストです。
 ''' </summary>
 Public Class UnProtectFileTests
-    Implements IDisposable
-
-    Private ReadOnly Work As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-    Private ReadOnly Form As New UnProtectFile.Form1()
-
-    Public Sub New()
-        Form.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form.Close()
-        Directory.Delete(Work, True)
-    End Sub
+    Inherits FormTests(Of UnProtectFile.Form1)
 
     ''' <summary>
     ''' リストのファイルを複合化開始ボタンで Folder に複合化し、表示されたメッセージを返します。
@@ -41,10 +29,8 @@ Public Class UnProtectFileTests
 
     <Fact>
     Public Sub AddFile_TakesPrcFilesOnly_AndOnce()
-        Dim Prc As String = Path.Combine(Work, "a.txt.prc")
-        Dim Other As String = Path.Combine(Work, "b.txt")
-        File.WriteAllText(Prc, "")
-        File.WriteAllText(Other, "")
+        Dim Prc As String = Path.Combine(Work, "a.txt.prc"), Other As String = Path.Combine(Work, "b.txt")
+        File.WriteAllText(Prc, "") : File.WriteAllText(Other, "")
 
         Using Answer As New ModalAnswer(ModalAnswer.Choose(Prc), ModalAnswer.Choose(Other), ModalAnswer.Choose(Prc))
             For i As Integer = 1 To 3
@@ -57,20 +43,18 @@ Public Class UnProtectFileTests
 
     <Fact>
     Public Sub DragAndDrop_TakesExistingPrcFilesOnly_AndOnce()
-        Dim Prc As String = Path.Combine(Work, "a.txt.prc")
-        Dim Other As String = Path.Combine(Work, "b.txt")
-        File.WriteAllText(Prc, "")
-        File.WriteAllText(Other, "")
+        Dim Prc As String = Path.Combine(Work, "a.txt.prc"), Other As String = Path.Combine(Work, "b.txt")
+        File.WriteAllText(Prc, "") : File.WriteAllText(Other, "")
         Dim Drag As Func(Of String(), DragEventArgs) = Function(Files) New DragEventArgs(New DataObject(DataFormats.FileDrop, Files), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
 
         Dim Missing As DragEventArgs = Drag({Prc, Path.Combine(Work, "none.prc")})
-        ProtectFileTests.Raise(Form.DataGridView1, "OnDragEnter", Missing)
+        Raise(Form.DataGridView1, "OnDragEnter", Missing)
         Assert.Equal(DragDropEffects.None, Missing.Effect)
 
         Dim Dropped As DragEventArgs = Drag({Prc, Other, Prc})
-        ProtectFileTests.Raise(Form.DataGridView1, "OnDragEnter", Dropped)
+        Raise(Form.DataGridView1, "OnDragEnter", Dropped)
         Assert.Equal(DragDropEffects.Copy, Dropped.Effect)
-        ProtectFileTests.Raise(Form.DataGridView1, "OnDragDrop", Dropped)
+        Raise(Form.DataGridView1, "OnDragDrop", Dropped)
         Assert.Equal(1, Form.DataGridView1.Rows.Count)
         Assert.Equal(Prc, Form.DataGridView1(0, 0).Value)
     End Sub
@@ -81,7 +65,7 @@ Public Class UnProtectFileTests
         Form.DataGridView1.Rows.Add("/tmp/b.prc")
 
         Form.DataGridView1.CurrentCell = Form.DataGridView1(0, 0)
-        ProtectFileTests.Raise(Form.DataGridView1, "OnDoubleClick", EventArgs.Empty)
+        Raise(Form.DataGridView1, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("/tmp/b.prc", Form.DataGridView1(0, 0).Value)
         Assert.Equal(1, Form.DataGridView1.Rows.Count)
 
