@@ -92,6 +92,15 @@ Public Class Form1
             Exit Sub
         End If
 
+        For X As Integer = 1 To DataGridView1.Rows.Count - 1
+            For Y As Integer = 0 To X - 1
+                If LCase(Path.GetFileName(DataGridView1(0, X).Value)) = LCase(Path.GetFileName(DataGridView1(0, Y).Value)) Then
+                    MessageBox.Show("同じ名前のファイルが複数あります。" + vbCrLf + "保存先で上書きされるため、一緒に暗号化できません。", "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Exit Sub
+                End If
+            Next Y
+        Next X
+
         If MessageBox.Show("ファイルを暗号化しますか？", "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then Exit Sub
 
         msgWin = New frm_msg
@@ -100,43 +109,48 @@ Public Class Form1
         Btn_Start.Enabled = False
         System.Windows.Forms.Application.DoEvents()
 
-        If ChkPassSave.Checked Then
-            Dim Key_Pas As String = ""
-            Key_Pas = EncryptString(Txt_PassWord.Text, "protectfile")
-            Dim sw As New System.IO.StreamWriter(Txt_New_KeyFile.Text, False, System.Text.Encoding.GetEncoding("shift_jis"))
-            'ファイルに書き込む
-            sw.Write(Key_Pas)
-            sw.Close()
-        End If
-
-        Dim newFileName As String = ""
-        Dim strPath As String = ""
-
-        If System.IO.File.Exists(Txt_Out_File.Text) = True Then
-            System.IO.File.Delete(Txt_Out_File.Text)
-        End If
-
-        Dim io_count As Integer
-
-        For io_count = 0 To DataGridView1.Rows.Count - 1
-            System.Windows.Forms.Application.DoEvents()
-            Dim aryFile As String() = Split(DataGridView1(0, io_count).Value, Path.DirectorySeparatorChar)
-            newFileName = aryFile(aryFile.Length - 1)
-
-            strPath = Txt_Out_File.Text + "\" + newFileName + ".prc"
-
-            If System.IO.File.Exists(strPath) = True Then
-                System.IO.File.Delete(strPath)
+        Try
+            If ChkPassSave.Checked Then
+                Dim Key_Pas As String = ""
+                Key_Pas = EncryptString(Txt_PassWord.Text, "protectfile")
+                Dim sw As New System.IO.StreamWriter(Txt_New_KeyFile.Text, False, System.Text.Encoding.GetEncoding("shift_jis"))
+                'ファイルに書き込む
+                sw.Write(Key_Pas)
+                sw.Close()
             End If
 
-            EncryptFile(DataGridView1(0, io_count).Value, strPath, Txt_PassWord.Text)
-            If Chk_DeleteFile.Checked = True Then
-                System.IO.File.Delete(DataGridView1(0, io_count).Value)
-            End If
-        Next io_count
+            Dim newFileName As String = ""
+            Dim strPath As String = ""
 
-        msgWin.Close()
-        Btn_Start.Enabled = True
+            If System.IO.File.Exists(Txt_Out_File.Text) = True Then
+                System.IO.File.Delete(Txt_Out_File.Text)
+            End If
+
+            Dim io_count As Integer
+
+            For io_count = 0 To DataGridView1.Rows.Count - 1
+                System.Windows.Forms.Application.DoEvents()
+                Dim aryFile As String() = Split(DataGridView1(0, io_count).Value, Path.DirectorySeparatorChar)
+                newFileName = aryFile(aryFile.Length - 1)
+
+                strPath = Txt_Out_File.Text + "\" + newFileName + ".prc"
+
+                If System.IO.File.Exists(strPath) = True Then
+                    System.IO.File.Delete(strPath)
+                End If
+
+                EncryptFile(DataGridView1(0, io_count).Value, strPath, Txt_PassWord.Text)
+                If Chk_DeleteFile.Checked = True Then
+                    System.IO.File.Delete(DataGridView1(0, io_count).Value)
+                End If
+            Next io_count
+        Catch ex As Exception
+            MessageBox.Show("暗号化できませんでした。" + vbCrLf + ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        Finally
+            msgWin.Close()
+            Btn_Start.Enabled = True
+        End Try
 
         MessageBox.Show("暗号化しました。" + vbCrLf + "パスワードを忘れると元に戻せないので注意して下さい。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Information)
 

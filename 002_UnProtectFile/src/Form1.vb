@@ -42,7 +42,7 @@ Public Class Form1
         'ダイアログを表示する 
         If (OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-            If Strings.Right(OpenFileDialog1.FileName, 4) = ".prc" Then
+            If LCase(Strings.Right(OpenFileDialog1.FileName, 4)) = ".prc" Then
 
                 '重複をチェックする
                 If DataGridView1.Rows.Count > 0 Then
@@ -137,6 +137,16 @@ Public Class Form1
             Exit Sub
         End If
 
+        For i As Integer = 1 To DataGridView1.Rows.Count - 1
+            For k1 As Integer = 0 To i - 1
+                If LCase(Path.GetFileName(DataGridView1.Item(0, i).Value)) = LCase(Path.GetFileName(DataGridView1.Item(0, k1).Value)) Then
+                    '同じ名前のファイルが複数ある場合（保存先で上書きされる）
+                    MessageBox.Show("同じ名前のファイルが複数あります。" & vbCrLf & "保存先で上書きされるため、一緒に複合化できません。", "エラー", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
+                    Exit Sub
+                End If
+            Next
+        Next
+
         If MessageBox.Show("ファイルを複合化しますか？", "確認", Windows.Forms.MessageBoxButtons.YesNo, Windows.Forms.MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No Then
             '複合化しない場合
             Exit Sub
@@ -148,38 +158,43 @@ Public Class Form1
         Btn_Start.Enabled = False
         Application.DoEvents()
 
-        For i As Integer = 0 To DataGridView1.Rows.Count - 1
+        Try
+            For i As Integer = 0 To DataGridView1.Rows.Count - 1
 
-            Application.DoEvents()
+                Application.DoEvents()
 
-            'フルパスからファイル名を分離
-            Dim _split() As String
-            _split = Split(DataGridView1.Item(0, i).Value, Path.DirectorySeparatorChar)
-            File_Name = Replace(_split(_split.Length - 1), ".prc", "")
+                'フルパスからファイル名を分離
+                Dim _split() As String
+                _split = Split(DataGridView1.Item(0, i).Value, Path.DirectorySeparatorChar)
+                File_Name = Path.GetFileNameWithoutExtension(_split(_split.Length - 1))
 
-            'フルパス
-            File_Fulp = Txt_Out_File.Text & "\" & File_Name
+                'フルパス
+                File_Fulp = Txt_Out_File.Text & "\" & File_Name
 
-            '複合化先ファイルが存在する場合は削除する
-            If System.IO.File.Exists(File_Fulp) Then
-                File.Delete(File_Fulp)
-            End If
-
-            '正常に複合化ができない場合
-            DecryptFile(DataGridView1.Item(0, i).Value, File_Fulp, Txt_PassWord.Text)
-            If Error_Flag Then
-                'エラーの場合
-                Flg = True
+                '複合化先ファイルが存在する場合は削除する
                 If System.IO.File.Exists(File_Fulp) Then
                     File.Delete(File_Fulp)
                 End If
-            End If
 
-        Next
+                '正常に複合化ができない場合
+                DecryptFile(DataGridView1.Item(0, i).Value, File_Fulp, Txt_PassWord.Text)
+                If Error_Flag Then
+                    'エラーの場合
+                    Flg = True
+                    If System.IO.File.Exists(File_Fulp) Then
+                        File.Delete(File_Fulp)
+                    End If
+                End If
 
-        frm1.Close()
+            Next
+        Catch ex As Exception
+            MessageBox.Show("複合化できませんでした。" & vbCrLf & ex.Message, "エラー", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
+            Exit Sub
+        Finally
+            frm1.Close()
 
-        Btn_Start.Enabled = True
+            Btn_Start.Enabled = True
+        End Try
 
         If Flg Then
             'パスワードが異っている場合
@@ -212,7 +227,7 @@ Public Class Form1
 
         For i As Integer = 0 To fileName.Length - 1
 
-            If Not Strings.Right(fileName(i), 4) = ".prc" Then
+            If Not LCase(Strings.Right(fileName(i), 4)) = ".prc" Then
                 '拡張子が「prc」以外の場合
                 Continue For
             End If

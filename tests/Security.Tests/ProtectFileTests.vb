@@ -108,7 +108,7 @@ Public Class ProtectFileTests
     <Fact>
     Public Sub StartButton_RefusesMissingInput_AndStopsWhenNotConfirmed()
         Dim Texts As New List(Of String)
-        Using Answer As New ModalAnswer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
+        Using Answer As New ModalAnswer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
             Form.Btn_Start.PerformClick()
             Form.DataGridView1.Rows.Add(MakeFiles(Work)(0))
             Form.Btn_Start.PerformClick()
@@ -118,6 +118,9 @@ Public Class ProtectFileTests
             Form.ChkPassSave.Checked = True
             Form.Btn_Start.PerformClick()
             Form.ChkPassSave.Checked = False
+            Form.DataGridView1.Rows.Add(Path.Combine(Work, "別", "メモ.txt"))
+            Form.Btn_Start.PerformClick()
+            Form.DataGridView1.Rows.RemoveAt(1)
             Form.Btn_Start.PerformClick()
             Texts = Answer.Texts
         End Using
@@ -126,6 +129,7 @@ Public Class ProtectFileTests
                       "エラー:保存先フォルダを選択して下さい。",
                       "エラー:パスワードを入力して下さい。",
                       "エラー:パスワード保存先を選択して下さい。",
+                      "エラー:同じ名前のファイルが複数あります。" & vbCrLf & "保存先で上書きされるため、一緒に暗号化できません。",
                       "確認:ファイルを暗号化しますか？"}, Texts.ToArray())
         Assert.Empty(Directory.GetFiles(Work, "*.prc"))
     End Sub

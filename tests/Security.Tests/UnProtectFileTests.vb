@@ -84,13 +84,16 @@ Public Class UnProtectFileTests
     <Fact>
     Public Sub StartButton_RefusesMissingInput_AndStopsWhenNotConfirmed()
         Dim Texts As List(Of String)
-        Using Answer As New ModalAnswer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
+        Using Answer As New ModalAnswer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
             Form.Btn_Start.PerformClick()
             Form.DataGridView1.Rows.Add(Path.Combine(Work, "a.txt.prc"))
             Form.Btn_Start.PerformClick()
             Form.Txt_Out_File.Text = Work
             Form.Btn_Start.PerformClick()
             Form.Txt_PassWord.Text = "pass"
+            Form.DataGridView1.Rows.Add(Path.Combine(Work, "別", "a.txt.prc"))
+            Form.Btn_Start.PerformClick()
+            Form.DataGridView1.Rows.RemoveAt(1)
             Form.Btn_Start.PerformClick()
             Texts = Answer.Texts
         End Using
@@ -98,6 +101,7 @@ Public Class UnProtectFileTests
         Assert.Equal({"エラー:複合化するファイルを追加して下さい。",
                       "エラー:保存先フォルダを選択して下さい。",
                       "エラー:パスワードを入力して下さい。",
+                      "エラー:同じ名前のファイルが複数あります。" & vbCrLf & "保存先で上書きされるため、一緒に複合化できません。",
                       "確認:ファイルを複合化しますか？"}, Texts.ToArray())
         Assert.False(File.Exists(Path.Combine(Work, "a.txt")))
     End Sub
