@@ -14,14 +14,14 @@ Public Class Form1
     Private Sub Btn_FileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_FileOpen.Click
 
         'アプリケーションのあるフォルダのパスを取得
-        Dim Location As System.Reflection.Assembly
-        Location = System.Reflection.Assembly.GetEntryAssembly()
+        Dim Current As System.Reflection.Assembly
+        Current = System.Reflection.Assembly.GetEntryAssembly()
 
         With OpenFileDialog1
             .Title = "複合化するファイルの選択"
 
             '初期表示するディレクトリの指定 
-            .InitialDirectory = System.IO.Path.GetDirectoryName(Location.Location)
+            .InitialDirectory = System.IO.Path.GetDirectoryName(Current.Location)
 
             'ユーザーが存在しないファイルを指定したときに警告を表示するか.
             .CheckFileExists = True
@@ -72,14 +72,14 @@ Public Class Form1
     Private Sub Btn_KeyFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_KeyFileOpen.Click
 
         '複合化用パスワードファイルをセット
-        Dim Location As System.Reflection.Assembly
-        Location = System.Reflection.Assembly.GetEntryAssembly()
+        Dim Current As System.Reflection.Assembly
+        Current = System.Reflection.Assembly.GetEntryAssembly()
 
         With OpenFileDialog1
             .Title = "パスワードファイルの選択"
 
             '初期表示するディレクトリの指定 
-            .InitialDirectory = System.IO.Path.GetDirectoryName(Location.Location)
+            .InitialDirectory = System.IO.Path.GetDirectoryName(Current.Location)
 
             'ユーザーが存在しないファイルを指定したときに警告を表示するか.
             .CheckFileExists = True
@@ -99,13 +99,13 @@ Public Class Form1
         'ダイアログを表示する 
         If (OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-            Dim _file As String
-            Dim sir As StreamReader = New StreamReader(OpenFileDialog1.FileName, System.Text.Encoding.GetEncoding("shift_jis"))
-            _file = sir.ReadToEnd()
-            sir.Close()
+            Dim KeyFile_str As String
+            Dim sr As StreamReader = New StreamReader(OpenFileDialog1.FileName, System.Text.Encoding.GetEncoding("shift_jis"))
+            KeyFile_str = sr.ReadToEnd()
+            sr.Close()
 
             '複合化処理～
-            Txt_PassWord.Text = DecryptString(_file, "protectfile")
+            Txt_PassWord.Text = DecryptString(KeyFile_str, "protectfile")
 
         End If
 
@@ -116,7 +116,7 @@ Public Class Form1
     Private Sub Btn_Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Start.Click
 
         Dim File_Name As String = ""    'ファイル名
-        Dim File_Fulp As String = ""    'フルパス
+        Dim File_FullPath As String = ""    'フルパス
         Dim Flg As Boolean = False      '複合化できないファイルが有った場合にtrueになります。
 
         If DataGridView1.Rows.Count = 0 Then
@@ -169,20 +169,20 @@ Public Class Form1
                 File_Name = Path.GetFileNameWithoutExtension(_split(_split.Length - 1))
 
                 'フルパス
-                File_Fulp = Txt_Out_File.Text & "\" & File_Name
+                File_FullPath = Txt_Out_File.Text & "\" & File_Name
 
                 '複合化先ファイルが存在する場合は削除する
-                If System.IO.File.Exists(File_Fulp) Then
-                    File.Delete(File_Fulp)
+                If System.IO.File.Exists(File_FullPath) Then
+                    File.Delete(File_FullPath)
                 End If
 
                 '正常に複合化ができない場合
-                DecryptFile(DataGridView1.Item(0, i).Value, File_Fulp, Txt_PassWord.Text)
+                DecryptFile(DataGridView1.Item(0, i).Value, File_FullPath, Txt_PassWord.Text)
                 If Error_Flag Then
                     'エラーの場合
                     Flg = True
-                    If System.IO.File.Exists(File_Fulp) Then
-                        File.Delete(File_Fulp)
+                    If System.IO.File.Exists(File_FullPath) Then
+                        File.Delete(File_FullPath)
                     End If
                 End If
 
