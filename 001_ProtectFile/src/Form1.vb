@@ -66,7 +66,6 @@ Public Class Form1
     ''' 暗号化開始ボタンクリック時の処理
     ''' </summary>
     Private Sub Btn_Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Start.Click
-        Dim Msg_No As String = ""
         Dim msgWin As frm_msg
 
         If DataGridView1.Rows.Count = 0 Then
