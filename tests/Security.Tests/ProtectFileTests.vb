@@ -107,7 +107,7 @@ Public Class ProtectFileTests
 
     <Fact>
     Public Sub StartButton_RefusesMissingInput_AndStopsWhenNotConfirmed()
-        Dim Texts As New List(Of String)
+        Dim Texts As List(Of String)
         Using Answer As New ModalAnswer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
             Form.Btn_Start.PerformClick()
             Form.DataGridView1.Rows.Add(MakeFiles(Work)(0))
